@@ -113,7 +113,7 @@ L2: End Sub
             ' gives 0, which makes the payment 0.
             vlong = InStr(txt_interet.Text, "/")
             If vlong > 0 Then
-                tauxannuel = CType(Left(txt_interet.Text, vlong - 1), Double)
+                tauxannuel = CType(Microsoft.VisualBasic.Left(txt_interet.Text, vlong - 1), Double)
                 If vlong < Len(txt_interet.Text) Then
                     tauxperiodique = CType(Mid(txt_interet.Text, vlong + 1, Len(txt_interet.Text) - vlong), Double)
                     tauxannuel = tauxannuel / tauxperiodique * 100

@@ -66,7 +66,7 @@ err_param:
         Resume fin_param
 
 sortie_param:
-        Dim parametre As New FrmParam
+        Dim parametre As New couleurs
         parametre.ShowDialog()
         parametre.Dispose()
         parametre.Close()

@@ -4,6 +4,10 @@ Option Explicit On
 Imports Microsoft.Office.Interop.Word
 
 Module IMFOWORD
+    Public Obj_Word As Microsoft.Office.Interop.Word.Application
+    Public Obj_Document As Microsoft.Office.Interop.Word.Document
+    Public Obj_Range As Microsoft.Office.Interop.Word.Range
+
     ''' <summary>
     ''' Reuses an already open Word. If Word cannot be started, the program ends.
     ''' </summary>

@@ -1,6 +1,9 @@
 Option Explicit On 
 Public Class Form1
 
+    ''' <summary>Rates per km of the three bands of the chosen RBT row.</summary>
+    Private taux1, taux2, taux3 As Double
+
     Public Sub New()
         MyBase.New()
 

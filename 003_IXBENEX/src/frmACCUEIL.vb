@@ -92,8 +92,8 @@ sortie:
 
     Private Sub cmd_param_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_param.Click
         On Error GoTo erreur
-        Dim fp As FrmParam
-        fp = New FrmParam
+        Dim fp As couleurs
+        fp = New couleurs
         fp.ShowDialog()
         fp.Dispose()
         fp.Close()
