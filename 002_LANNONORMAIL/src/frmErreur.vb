@@ -16,7 +16,8 @@ Public Class frmErreur
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Hide()
+        ' Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other windows disabled.
+        Me.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -269,8 +269,9 @@ L2:
     End Sub
 
     Private Sub Cquitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cquitter.Click
-        ' Hidden, not closed, so the entered values remain when the form is shown again.
-        Me.Hide()
+        ' Closing a modal form does not dispose it, so the entered values remain until the caller
+        ' disposes it. Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other windows disabled.
+        Me.Close()
 
     End Sub
 

@@ -90,8 +90,9 @@ erreur:
     End Sub
 
     Private Sub Cquitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cquitter.Click
-        ' Hide keeps this instance, so Load does not run again when it is shown again.
-        Me.Hide()
+        ' Closing a modal form keeps this instance, so Load does not run again when it is shown again.
+        ' Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other windows disabled.
+        Me.Close()
     End Sub
 
     Private Sub ListView1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.TextChanged

@@ -129,7 +129,8 @@ suite:
         GoTo masquer
         Resume masquer
 masquer:
-        Me.Hide()
+        ' Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other windows disabled.
+        Me.Close()
 fin:
     End Sub
 
