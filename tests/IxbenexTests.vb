@@ -159,4 +159,39 @@ Public Class IxbenexTests
     Private Shared Function Row(ByVal list As TARIFS) As String
         Return String.Join(" ", list.ListView1.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
     End Function
+
+    ''' <summary>X4: Imprimer writes the remboursements row with cle 3, then overwrites it; Editions shows it.</summary>
+    <Fact>
+    Public Sub ImprimerWritesTheAllowanceThatEditionsShows()
+        Db.Scales()
+        Db.Run("DELETE FROM remboursements")
+        Dim shown As New List(Of Integer)
+        Using home As New frmACCUEIL
+            home.Show()
+            Ui.Answer(Of Form1)(
+                Sub(f)
+                    f.DateTimePicker1.Value = New Date(2027, 3, 1)
+                    f.txt_nom.Text = "Martin"
+                    f.txt_marque.Text = "Clio"
+                    f.txt_affaire.Text = "Dossier 12"
+                    For Each kms In {"4000", "25000"}
+                        f.cmb_tranche.SelectedIndex = If(kms = "4000", 0, 2)
+                        f.txt_kms.Text = kms
+                        Ui.Answer(Of Editions)(
+                            Sub(e)
+                                shown.Add(DirectCast(e.Etat.Controls("remboursements"), DataGridView).Rows.Count)
+                                e.Cquitter.PerformClick()
+                            End Sub)
+                        f.btn_imprimer.PerformClick()
+                    Next
+                    f.Close()
+                End Sub)
+            home.cmd_factures.PerformClick()
+        End Using
+        Ui.Done()
+        Assert.Equal({1, 1}, shown)
+        Dim row = Db.Rows("SELECT * FROM remboursements").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(New Object() {3L, New Date(2027, 3, 1), "voiture", "5", "Au dessus de 20000", 0.35, "Martin", "Clio", "Dossier 12", 25000.0, 7000.0, 15750.0, CShort(7)},
+                     {"cle", "date", "type", "chevaux", "tranche", "taux", "nom", "vehicule", "affaire", "kms", "ajout", "montant", "edite"}.Select(Function(c) If(TypeOf row(c) Is Date, CDate(row(c)).Date, row(c))))
+    End Sub
 End Class

@@ -87,4 +87,42 @@ Public Class SolneniaTests
             Assert.False(f.txt_an.Enabled)
         End Using
     End Sub
+
+    ''' <summary>S3: Imprimer writes one amortissements row a payment and Editions shows them.</summary>
+    <Fact>
+    Public Sub ImprimerWritesTheScheduleThatEditionsShows()
+        Dim shown = -1
+        Using home As New frmACCUEIL
+            home.Show()
+            Ui.Answer(Of Form1)(
+                Sub(f)
+                    f.btn_imprimer.PerformClick()
+                    f.DateTimePicker1.Value = New Date(2027, 1, 31)
+                    f.txt_montant.Text = "10000"
+                    f.txt_interet.Text = "6"
+                    f.txt_mois.Text = "12"
+                    f.btn_calculer.PerformClick()
+                    Ui.Answer(Of Editions)(
+                        Sub(e)
+                            shown = DirectCast(e.Etat.Controls("amortissements"), DataGridView).Rows.Count
+                            e.Cquitter.PerformClick()
+                            Assert.True(e.IsDisposed)
+                        End Sub)
+                    f.btn_imprimer.PerformClick()
+                    f.Close()
+                End Sub)
+            home.cmd_factures.PerformClick()
+        End Using
+        Ui.Done()
+        Assert.Equal(12, shown)
+        Dim rows = Db.Rows("SELECT * FROM amortissements ORDER BY echeance").Rows
+        Assert.Equal(12, rows.Count)
+        Assert.Equal({10000.0, 860.66, 6, 12, 10000, 50, 810.66, 9189.34},
+                     {"capital-initial", "mensualite", "taux", "duree", "capital", "interet", "rembourse", "solde"}.Select(Function(c) Math.Round(CDbl(rows(0)(c)), 2)))
+        Assert.Equal("Mensuelle", rows(0)("periode"))
+        Assert.Equal(New Date(2027, 2, 28), CDate(rows(0)("echeance")).Date)
+        Assert.Equal(New Date(2028, 1, 28), CDate(rows(11)("echeance")).Date)
+        Assert.Equal({2027L, 2028L}, {rows(0)("cle"), rows(11)("cle")})
+        Assert.Equal(0, Math.Round(CDbl(rows(11)("solde")), 2))
+    End Sub
 End Class

@@ -109,8 +109,10 @@ fin_imp:
         nom_report.Dispose()
         nom_report.Close()
         Etat.Dispose()
-        Me.Dispose()
+        ' The dialog is closed before it is disposed: under Mono, disposing it first leaves the
+        ' window below disabled.
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub Etat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Etat.Load

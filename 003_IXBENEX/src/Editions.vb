@@ -135,8 +135,10 @@ sortie:
         nom_report.Dispose()
         nom_report.Close()
         Etat.Dispose()
-        Dispose()
+        ' The dialog is closed before it is disposed: under Mono, disposing it first leaves the
+        ' window below disabled.
         Close()
+        Dispose()
     End Sub
 
 
