@@ -30,6 +30,15 @@ Friend Module Ui
                    End Sub)
     End Sub
 
+    ''' <summary>Accepts the next colour dialog with OK, as a user who chose its colour.</summary>
+    Friend Sub AnswerColorDialog()
+        AnswerWhen(Function(f) f.GetType().Name = "DialogForm", Sub(f) Descendants(f).OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
+    End Sub
+
+    Private Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Descendants(c)))
+    End Function
+
     Private Sub AnswerWhen(ByVal match As Func(Of Form, Boolean), ByVal answer As Action(Of Form))
         Dim timer As New Timer With {.Interval = 50}
         waiting.Add(timer)

@@ -91,6 +91,9 @@ sortie_erreur:
             End If
         End If
 sortie:
+        ' A short or wrong color.ini leaves it open here: it is closed, so that the colour screen can
+        ' write it again.
+        FileClose(1)
         Ctl.BackColor = c_Form
         ' The factor is height/600 for 480, 768, 1050 and 1200, but 1024 uses 1.6. Any other
         ' height leaves sizes unchanged.
