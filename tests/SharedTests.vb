@@ -23,19 +23,14 @@ Public Class SharedTests
                 home.cmd_param.PerformClick()
             End Using
             Assert.Equal({"255", "30", "20", "10"}, File.ReadAllLines(Ini).Skip(4).Take(4).Select(Function(l) l.Trim()))
-            Assert.Equal(chosen, Restart(Function() New IXBENEX.frmACCUEIL).BackColor)
-            Using home As New IXBENEX.frmACCUEIL
-                home.Show()
-                Ui.Answer(Of IXBENEX.couleurs)(
-                    Sub(c)
-                        Ui.AnswerMsgBox()
-                        c.Corigine.PerformClick()
-                        c.Button2.PerformClick()
-                    End Sub)
-                home.cmd_param.PerformClick()
+            Using home = Restart(Function() New IXBENEX.frmACCUEIL)
+                Assert.Equal(chosen, home.BackColor)
+                WriteOriginalColours(home)
             End Using
             Assert.Equal(28, File.ReadAllLines(Ini).Length)
-            Assert.Equal(Color.FromArgb(255, 56, 69, 65), Restart(Function() New SOLNENIA.frmACCUEIL).BackColor)
+            Using home = Restart(Function() New SOLNENIA.frmACCUEIL)
+                Assert.Equal(Color.FromArgb(255, 56, 69, 65), home.BackColor)
+            End Using
             Ui.Done()
         Finally
             File.Delete(Ini)
@@ -56,13 +51,7 @@ Public Class SharedTests
                 Assert.Equal(Color.FromArgb(255, red, green, blue).ToArgb(), IXBENEX.IMMO01.c_Button.ToArgb())
                 Assert.Equal(Color.Navy, home.BackColor)
                 Assert.Equal(Color.Cornsilk, IXBENEX.IMMO01.c_TextBox)
-                Ui.Answer(Of IXBENEX.couleurs)(
-                    Sub(c)
-                        Ui.AnswerMsgBox()
-                        c.Corigine.PerformClick()
-                        c.Button2.PerformClick()
-                    End Sub)
-                home.cmd_param.PerformClick()
+                WriteOriginalColours(home)
             End Using
             Ui.Done()
             Assert.Equal(28, File.ReadAllLines(Ini).Length)
@@ -148,6 +137,17 @@ Public Class SharedTests
         Finally
             Directory.Delete(folder, True)
         End Try
+    End Sub
+
+    ''' <summary>Opens PARAMETRAGE DU LOGICIEL, writes the original colours, and leaves with Abandonner.</summary>
+    Private Shared Sub WriteOriginalColours(ByVal home As IXBENEX.frmACCUEIL)
+        Ui.Answer(Of IXBENEX.couleurs)(
+            Sub(c)
+                Ui.AnswerMsgBox()
+                c.Corigine.PerformClick()
+                c.Button2.PerformClick()
+            End Sub)
+        home.cmd_param.PerformClick()
     End Sub
 
     ''' <summary>Starts the program's window anew, as at a new start: the database and colours are read again.</summary>
