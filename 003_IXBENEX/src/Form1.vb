@@ -270,7 +270,8 @@ L2:
 
     Private Sub Cquitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cquitter.Click
         ' Closing a modal form does not dispose it, so the entered values remain until the caller
-        ' disposes it. Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other windows disabled.
+        ' disposes it. Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other
+        ' windows disabled.
         Me.Close()
 
     End Sub

@@ -91,7 +91,8 @@ erreur:
 
     Private Sub Cquitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cquitter.Click
         ' Closing a modal form keeps this instance, so Load does not run again when it is shown again.
-        ' Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other windows disabled.
+        ' Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other windows
+        ' disabled.
         Me.Close()
     End Sub
 
