@@ -28,6 +28,11 @@ Public Class SolneniaTests
                     f.txt_interet.Text = "6"
                     f.btn_calculer.PerformClick()
                     payment = f.txt_mensualite.Text
+                    ' Once the duration is emptied, it is missing again.
+                    f.txt_mois.Text = ""
+                    Ui.AnswerMsgBox()
+                    f.btn_calculer.PerformClick()
+                    Assert.Equal("Veuillez préciser la durée du prêt en années ou en mois. ", Ui.Messages.Last())
                     f.Close()
                 End Sub)
             home.cmd_factures.PerformClick()
@@ -81,10 +86,17 @@ Public Class SolneniaTests
             f.txt_interet.Text = "6"
             f.Ran.Checked = True
             f.txt_an.Text = "2"
+            f.Rannu.PerformClick()
             f.btn_effacer.PerformClick()
             Assert.Equal({"", "", "", ""}, {f.txt_montant.Text, f.txt_interet.Text, f.txt_an.Text, f.txt_mois.Text})
             Assert.True(f.Rmois.Checked)
             Assert.False(f.txt_an.Enabled)
+            ' Effacer also brings back the monthly payment.
+            f.txt_montant.Text = "10000"
+            f.txt_interet.Text = "6"
+            f.txt_mois.Text = "12"
+            f.btn_calculer.PerformClick()
+            Assert.Equal(Format(860.66, "F"), f.txt_mensualite.Text)
         End Using
     End Sub
 
@@ -109,11 +121,18 @@ Public Class SolneniaTests
                             Assert.True(e.IsDisposed)
                         End Sub)
                     f.btn_imprimer.PerformClick()
+                    ' Once the fields are emptied, the calculation stops at its message and nothing
+                    ' is printed.
+                    f.btn_effacer.PerformClick()
+                    Ui.AnswerMsgBox()
+                    Ui.Answer(Of Editions)(Sub(e) e.Cquitter.PerformClick())
+                    f.btn_imprimer.PerformClick()
+                    Assert.Equal({"Veuillez préciser le montant du prêt. "}, Ui.Messages)
                     f.Close()
                 End Sub)
             home.cmd_factures.PerformClick()
         End Using
-        Ui.Done()
+        Ui.Done(1)
         Assert.Equal(12, shown)
         Dim rows = Db.Rows("SELECT * FROM amortissements ORDER BY echeance").Rows
         Assert.Equal(12, rows.Count)

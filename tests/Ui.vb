@@ -61,8 +61,11 @@ Friend Module Ui
         timer.Start()
     End Sub
 
-    ''' <summary>Fails when an answer failed or its window never showed; clears the messages.</summary>
-    Friend Sub Done()
+    ''' <summary>
+    ''' Fails when an answer failed, or when the number of windows awaited that never showed is
+    ''' other than unanswered; clears the messages.
+    ''' </summary>
+    Friend Sub Done(Optional ByVal unanswered As Integer = 0)
         Dim missed = waiting.Count
         waiting.ForEach(Sub(t) t.Stop())
         waiting.Clear()
@@ -70,7 +73,7 @@ Friend Module Ui
         Dim caught = failure
         failure = Nothing
         If caught IsNot Nothing Then Throw New Xunit.Sdk.XunitException("A window's answer failed: " & caught.ToString())
-        Assert.Equal(0, missed)
+        Assert.Equal(unanswered, missed)
     End Sub
 
     ''' <summary>Raises a control's event as a user's key or double-click would.</summary>

@@ -42,6 +42,7 @@ err_imp:
         frm_err.ShowDialog()
         frm_err.Dispose()
         frm_err.Close()
+        Cursor = Cursors.Arrow
         Resume fin_imp
 sortie_imp:
         Dim serverInfo As New ConnectionInfo
@@ -60,6 +61,7 @@ sortie_imp:
         Dim crTables As CrystalDecisions.CrystalReports.Engine.Tables
         Dim crtable As Table
 
+        tabReportDocument.Dispose()
         tabReportDocument = nom_report
         ' Every report table is pointed at the database open in db, so the report reads the same
         ' data as the application.

@@ -76,6 +76,8 @@ L2: End Sub
             Exit Sub
         End If
 
+        ' The duration is read from the boxes at each calculation, so an emptied one is missing.
+        Edurée = 0
         If Val(txt_an.Text) > 0 Then
             Select Case periode
                 Case 1
@@ -174,9 +176,12 @@ L2: End Sub
 
     Private Sub btn_imprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_imprimer.Click
         ' Printing needs an earlier calculation with a non-zero payment. The calculation is then
-        ' run again so the schedule uses the values now in the boxes.
+        ' run again so the schedule uses the values now in the boxes; when it stops at a message,
+        ' the payment stays 0 and nothing is printed.
         If Rmon_fin = 0 Or Rmen = 0 Then Exit Sub
+        Rmen = 0
         btn_calculer_Click(Me, e)
+        If Rmen = 0 Then Exit Sub
 
         'Vider la base 
         vrequete = "select * from amortissements"
@@ -255,6 +260,8 @@ L2: End Sub
         txt_montant.Text = ""
         Rmois.Checked = True
         Rmens.Checked = True
+        ' Setting Checked raises no Click: the monthly period and its label are set here.
+        Rmens_Click(Rmens, e)
     End Sub
 
     Private Sub Cquitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cquitter.Click

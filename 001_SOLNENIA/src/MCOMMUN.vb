@@ -40,6 +40,8 @@ L1:
         Loop
         FileClose(Gnumfichier)
 L0:
+        ' An error jumps here past the FileClose above: the file is closed here too.
+        FileClose(Gnumfichier)
         Exit Sub
     End Sub
     Public Sub MEchange(ByRef A As String, ByRef B As String)
