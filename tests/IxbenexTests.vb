@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Xunit
 Imports IXBENEX
 
@@ -81,6 +82,20 @@ Public Class IxbenexTests
         Assert.Equal(0, Db.Rows("SELECT * FROM RBT").Rows.Count)
     End Sub
 
+    ''' <summary>X2: a row that BAREMES can't read shows frmErreur, and the list is drawn again.</summary>
+    <Fact>
+    Public Sub AnUnreadableScaleLeavesTheListDrawn()
+        Db.Scales()
+        Db.Run("INSERT INTO RBT (type) VALUES (NULL)")
+        Ui.Answer(Of frmErreur)(Sub(e) e.Button1.PerformClick())
+        Using list As New TARIFS
+            list.Show()
+            Assert.False(CBool(GetType(ListView).GetField("updating", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(list.ListView1)))
+            Assert.True(IMMO01.DnRech.EOF)
+        End Using
+        Ui.Done()
+    End Sub
+
     ''' <summary>X3: from the home window, the lists come from RBT and Calculer gives the amount.</summary>
     <Fact>
     Public Sub CalculGivesTheAllowance()
@@ -105,19 +120,19 @@ Public Class IxbenexTests
             home.cmd_factures.PerformClick()
         End Using
         Ui.Done()
-        Assert.Equal(Format(15750, "F"), amount)
+        Assert.Equal(Format(8750, "F"), amount)
     End Sub
 
-    ''' <summary>X3: the lower bands' amount of each vehicle, and the band warnings.</summary>
+    ''' <summary>X3: the lower bands' amount plus the distance within the band, and the band warnings.</summary>
     <Theory>
     <InlineData(0, 0, "4000", "2000.00", Nothing)>
     <InlineData(0, 0, "6000", "", "Cette tranche s'applique aux kilométrages inférieurs à 5.001 kilomètres par an.")>
-    <InlineData(0, 1, "10000", "5500.00", Nothing)>
+    <InlineData(0, 1, "10000", "4000.00", Nothing)>
     <InlineData(0, 1, "4000", "1200.00", "Cette tranche s'applique aux kilométrages supérieurs à 5.001 kilomètres par an.")>
     <InlineData(0, 2, "10000", "3500.00", "Cette tranche s'applique aux kilométrages supérieurs à 20.000 kilomètres par an.")>
-    <InlineData(1, 2, "7000", "1250.00", Nothing)>
+    <InlineData(1, 2, "7000", "950.00", Nothing)>
     <InlineData(1, 1, "7000", "", "Cette tranche s'applique aux kilométrages inférieurs à 6.000 kilomètres par an.")>
-    <InlineData(2, 2, "6000", "1800.00", Nothing)>
+    <InlineData(2, 2, "6000", "1300.00", Nothing)>
     <InlineData(2, 0, "2500", "", "Cette tranche s'applique aux kilométrages inférieurs à 2.001 kilomètres par an.")>
     Public Sub BandsAndTheirWarnings(ByVal vehicle As Integer, ByVal band As Integer, ByVal kms As String, ByVal expected As String, ByVal warning As String)
         Db.Scales()
@@ -184,14 +199,20 @@ Public Class IxbenexTests
                             End Sub)
                         f.btn_imprimer.PerformClick()
                     Next
+                    ' A print whose calculation stops at a band warning writes and shows nothing.
+                    f.cmb_tranche.SelectedIndex = 0
+                    f.txt_kms.Text = "6000"
+                    Ui.AnswerMsgBox()
+                    Ui.Answer(Of Editions)(Sub(e) e.Cquitter.PerformClick())
+                    f.btn_imprimer.PerformClick()
                     f.Close()
                 End Sub)
             home.cmd_factures.PerformClick()
         End Using
-        Ui.Done()
+        Ui.Done(1)
         Assert.Equal({1, 1}, shown)
         Dim row = Db.Rows("SELECT * FROM remboursements").Rows.Cast(Of DataRow).Single()
-        Assert.Equal(New Object() {3L, New Date(2027, 3, 1), "voiture", "5", "Au dessus de 20000", 0.35, "Martin", "Clio", "Dossier 12", 25000.0, 7000.0, 15750.0, CShort(7)},
+        Assert.Equal(New Object() {3L, New Date(2027, 3, 1), "voiture", "5", "Au dessus de 20000", 0.35, "Martin", "Clio", "Dossier 12", 25000.0, 0.0, 8750.0, CShort(7)},
                      {"cle", "date", "type", "chevaux", "tranche", "taux", "nom", "vehicule", "affaire", "kms", "ajout", "montant", "edite"}.Select(Function(c) If(TypeOf row(c) Is Date, CDate(row(c)).Date, row(c))))
     End Sub
 End Class

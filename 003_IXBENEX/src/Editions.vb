@@ -69,6 +69,7 @@ Friend Class Editions
         crTableLogonInfo = New CrystalDecisions.Shared.TableLogOnInfo
         Dim crConnectionInfo As New ConnectionInfo
 
+        crReportDocument.Dispose()
         ' From here the logon is applied to the same report object that the viewer displays.
         crReportDocument = nom_report
 
@@ -125,6 +126,7 @@ erreur:
             fr.Dispose()
             fr.Close()
         End If
+        Me.Cursor = Cursors.Arrow
         Resume sortie
 sortie:
     End Sub

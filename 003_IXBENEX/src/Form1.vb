@@ -157,13 +157,13 @@ L2:
                             If Val(txt_kms.Text) > 5000 Then MsgBox("Cette tranche s'applique aux kilométrages inférieurs à 5.001 kilomètres par an.") : Exit Sub
                         Case 1 ' 5001 à 20000
                             taux = taux2
-                            ajout = 5000 * taux1
+                            ajout = 5000 * (taux1 - taux2)
                             txt_montant.Text = ""
                             If Val(txt_kms.Text) > 20000 Then MsgBox("Cette tranche s'applique aux kilométrages inférieurs à 20.000 kilomètres par an.") : ajout = 0 : Exit Sub
                             If Val(txt_kms.Text) < 5001 Then MsgBox("Cette tranche s'applique aux kilométrages supérieurs à 5.001 kilomètres par an.") : ajout = 0
                         Case 2 ' au delà de 20000
                             taux = taux3
-                            ajout = 5000 * taux1 + 15000 * taux2
+                            ajout = 5000 * taux1 + 15000 * taux2 - 20000 * taux3
                             txt_montant.Text = ""
                             If Val(txt_kms.Text) < 20001 Then MsgBox("Cette tranche s'applique aux kilométrages supérieurs à 20.000 kilomètres par an.") : ajout = 0
                     End Select
@@ -176,13 +176,13 @@ L2:
                             If Val(txt_kms.Text) > 3000 Then MsgBox("Cette tranche s'applique aux kilométrages inférieurs à 3.001 kilomètres par an.") : Exit Sub
                         Case 1 ' 3001 à 6000
                             taux = taux2
-                            ajout = 3000 * taux1
+                            ajout = 3000 * (taux1 - taux2)
                             txt_montant.Text = ""
                             If Val(txt_kms.Text) < 3001 Then MsgBox("Cette tranche s'applique aux kilométrages supérieurs à 3.000 kilomètres par an.") : ajout = 0
                             If Val(txt_kms.Text) > 6000 Then MsgBox("Cette tranche s'applique aux kilométrages inférieurs à 6.000 kilomètres par an.") : ajout = 0 : Exit Sub
                         Case 2 ' au delà de 6000
                             taux = taux3
-                            ajout = 3000 * taux1 + 3000 * taux2
+                            ajout = 3000 * taux1 + 3000 * taux2 - 6000 * taux3
                             txt_montant.Text = ""
                             If Val(txt_kms.Text) < 6001 Then MsgBox("Cette tranche s'applique aux kilométrages supérieurs à 6.000 kilomètres par an.") : ajout = 0
                     End Select
@@ -195,21 +195,22 @@ L2:
                             If Val(txt_kms.Text) > 2000 Then MsgBox("Cette tranche s'applique aux kilométrages inférieurs à 2.001 kilomètres par an.") : txt_montant.Text = "" : Exit Sub
                         Case 1 ' 2001 à 5000
                             taux = taux2
-                            ajout = 2000 * taux1
+                            ajout = 2000 * (taux1 - taux2)
                             txt_montant.Text = ""
                             If Val(txt_kms.Text) < 2001 Then MsgBox("Cette tranche s'applique aux kilométrages supérieurs à 2.000 kilomètres par an.") : ajout = 0
                             If Val(txt_kms.Text) > 5000 Then MsgBox("Cette tranche s'applique aux kilométrages inférieurs à 5.000 kilomètres par an.") : ajout = 0 : Exit Sub
                         Case 2 ' au delà de 5000
                             taux = taux3
-                            ajout = 2000 * taux1 + 3000 * taux2
+                            ajout = 2000 * taux1 + 3000 * taux2 - 5000 * taux3
                             txt_montant.Text = ""
                             If Val(txt_kms.Text) < 5001 Then MsgBox("Cette tranche s'applique aux kilométrages supérieurs à 5.000 kilomètres par an.") : ajout = 0
 
                     End Select
             End Select
-            ' The whole distance is multiplied by the band rate and the lower bands' fixed amount
-            ' is added. With 25000 km, T1=0.5, T2=0.3, T3=0.35: ajout = 2500 + 4500 = 7000, so
-            ' resul = 8750 + 7000 = 15750.
+            ' The whole distance is multiplied by the band rate, and ajout adds the lower bands'
+            ' amount less their distance at the band rate, so only the distance within the band
+            ' takes its rate. With 25000 km, T1=0.5, T2=0.3, T3=0.35: ajout = 2500 + 4500 - 7000
+            ' = 0, so resul = 8750, which is 2500 + 4500 + 5000 * 0.35.
             resul = (Val(txt_kms.Text) * taux) + ajout
             txt_montant.Text = Format(resul, "F")
         End If
@@ -218,8 +219,9 @@ L2:
 
     Private Sub btn_imprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_imprimer.Click
         ' Recalculate first so the saved rate and amount match the current inputs. If that stops
-        ' early, resul stays 0 and is saved as 0.
+        ' early, resul stays 0 and nothing is saved or printed.
         btn_calculer_Click(Me, e)
+        If resul = 0 Then Exit Sub
 
         ' Only the row with cle 3 is written. It is created once, and every later print overwrites
         ' it.

@@ -62,8 +62,11 @@ Partial Public Class TARIFS
         ListView1.EndUpdate()
 fin:
         Exit Sub
-' Any error shows frmErreur and then leaves the method through fin.
+' Any error closes the recordset, ends the list's update, shows frmErreur and then leaves the
+' method through fin.
 erreur:
+        DnRech.Close()
+        ListView1.EndUpdate()
         Dim dlg As New frmErreur()
         dlg.ShowDialog()
         dlg.Dispose()

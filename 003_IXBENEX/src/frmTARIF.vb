@@ -20,10 +20,12 @@ Public Class frmTARIF
    
     Private Sub frmTARIF_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Any error shows frmErreur and then jumps to fin, so the remaining fields stay unfilled.
+        ' Any error closes the recordset, shows frmErreur and then jumps to fin, so the remaining
+        ' fields stay unfilled.
         On Error GoTo err_recup
         GoTo suite
 err_recup:
+        DnRech.Close()
         Dim monform2 As New frmErreur
         monform2.ShowDialog()
         monform2.Dispose()
@@ -47,6 +49,7 @@ suite:
                 txt_T3.Text = DnRech.Fields("T3").Value
                 txt_AJ.Text = DnRech.Fields("AJ").Value
             End If
+            DnRech.Close()
         Else
             If MsgBox("Vous allez ajouter un nouveau barême", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                 ' Type and power are editable only for a new scale. The designer keeps them locked
@@ -65,6 +68,8 @@ fin:
         On Error GoTo err_recup
         GoTo suite
 err_recup:
+        ' The recordset is closed, which drops an edit or a new row left unsaved.
+        DnRech.Close()
         Dim monform2 As New frmErreur
         monform2.ShowDialog()
         monform2.Dispose()
@@ -111,7 +116,8 @@ suite:
         DnRech.Fields("type").Value = txt_type.Text
         DnRech.Fields("chevaux").Value = txt_chevaux.Text
         ' CDbl reads the text with the current culture, so "0,5" gives 0.5 under a French locale.
-        ' Empty or non-numeric text raises an error before Update, so nothing is written.
+        ' Empty or non-numeric text raises an error before Update, so nothing is written and the
+        ' recordset is closed.
         zone_total = CDbl(txt_T1.Text)
         DnRech.Fields("T1").Value = zone_total
         zone_total = CDbl(txt_T1K.Text)
