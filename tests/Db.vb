@@ -13,14 +13,8 @@ Friend Module Db
     End Function
 
     Friend Sub Run(ByVal sql As String, ByVal ParamArray values As Object())
-        Using connection As New SqliteConnection("Data Source=" & Location)
-            connection.Open()
-            Using command As New SqliteCommand(sql, connection)
-                For n = 0 To values.Length - 1
-                    command.Parameters.AddWithValue("@p" & n, values(n))
-                Next
-                command.ExecuteNonQuery()
-            End Using
+        Using connection = DAO.Engine.Connect(Location)
+            DAO.Engine.Execute(connection, sql, values)
         End Using
     End Sub
 
