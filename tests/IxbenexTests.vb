@@ -13,7 +13,7 @@ Public Class IxbenexTests
             Assert.NotNull(IMMO01.db)
             Assert.Equal(IMMO01.c_Form, home.BackColor)
             Ui.Answer(Of TARIFS)(Sub(f) f.Cquitter.PerformClick())
-            home.cms_tarifs.PerformClick()
+            home.cmd_tarifs.PerformClick()
             Ui.Answer(Of couleurs)(Sub(f) f.Button2.PerformClick())
             home.cmd_param.PerformClick()
             Ui.Answer(Of Form1)(Sub(f) f.Cquitter.PerformClick())
@@ -37,7 +37,7 @@ Public Class IxbenexTests
                     listed.Add(Row(list))
                     Choose(list)
                     Ui.Answer(Of frmTARIF)(Sub(f) Fill(f, Nothing, Nothing, "0.6"))
-                    list.bnt_modifier.PerformClick()
+                    list.btn_modifier.PerformClick()
                     listed.Add(Row(list))
                     Choose(list)
                     Ui.Answer(Of frmTARIF)(Sub(f) Fill(f, Nothing, Nothing, "0.7"))
@@ -53,7 +53,7 @@ Public Class IxbenexTests
                     listed.Add(list.ListView1.Items.Count.ToString())
                     list.Cquitter.PerformClick()
                 End Sub)
-            home.cms_tarifs.PerformClick()
+            home.cmd_tarifs.PerformClick()
         End Using
         Ui.Done()
         Assert.Equal({"voiture 5 5000 0.5 20000 0.3 1000 0.35", "voiture 5 5000 0.6 20000 0.3 1000 0.35",

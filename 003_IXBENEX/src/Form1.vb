@@ -251,10 +251,10 @@ L2:
 
 
         Me.Cursor = Cursors.WaitCursor
-        Dim boxMwd As New Editions()
-        boxMwd.ShowDialog()
-        boxMwd.Dispose()
-        boxMwd.Close()
+        Dim boxEditions As New Editions()
+        boxEditions.ShowDialog()
+        boxEditions.Dispose()
+        boxEditions.Close()
         Me.Cursor = Cursors.Arrow
 
     End Sub

@@ -21,14 +21,14 @@ Partial Public Class TARIFS
     Public WithEvents Cquitter As System.Windows.Forms.Button
     Friend WithEvents btn_ajouter As System.Windows.Forms.Button
     Friend WithEvents btn_supprimer As System.Windows.Forms.Button
-    Friend WithEvents bnt_modifier As System.Windows.Forms.Button
+    Friend WithEvents btn_modifier As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(TARIFS))
         Me.ListView1 = New System.Windows.Forms.ListView
         Me.Cquitter = New System.Windows.Forms.Button
         Me.btn_ajouter = New System.Windows.Forms.Button
         Me.btn_supprimer = New System.Windows.Forms.Button
-        Me.bnt_modifier = New System.Windows.Forms.Button
+        Me.btn_modifier = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'ListView1
@@ -74,19 +74,19 @@ Partial Public Class TARIFS
         Me.btn_supprimer.TabIndex = 12
         Me.btn_supprimer.Text = "&Supprimer"
         '
-        'bnt_modifier
+        'btn_modifier
         '
-        Me.bnt_modifier.Location = New System.Drawing.Point(584, 512)
-        Me.bnt_modifier.Name = "bnt_modifier"
-        Me.bnt_modifier.Size = New System.Drawing.Size(96, 24)
-        Me.bnt_modifier.TabIndex = 13
-        Me.bnt_modifier.Text = "&Modifier"
+        Me.btn_modifier.Location = New System.Drawing.Point(584, 512)
+        Me.btn_modifier.Name = "btn_modifier"
+        Me.btn_modifier.Size = New System.Drawing.Size(96, 24)
+        Me.btn_modifier.TabIndex = 13
+        Me.btn_modifier.Text = "&Modifier"
         '
         'TARIFS
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(792, 562)
-        Me.Controls.Add(Me.bnt_modifier)
+        Me.Controls.Add(Me.btn_modifier)
         Me.Controls.Add(Me.btn_supprimer)
         Me.Controls.Add(Me.btn_ajouter)
         Me.Controls.Add(Me.Cquitter)

@@ -13,7 +13,7 @@ Partial Public Class TARIFS
 
 #Region "Suivi d'un catalogue de tarifs"
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TARIFS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo erreur
         Me.Text = "BAREME DES REMBOURSEMENTS"
         ' Clear removes the columns as well as the items. That is why the columns are added again
@@ -42,19 +42,19 @@ Partial Public Class TARIFS
         vrequete = "select * from RBT order by type, chevaux"
         DnRech = db.OpenRecordset(vrequete)
         While Not DnRech.EOF = True
-            Dim oListtegy As New ListViewItem
+            Dim oListItem As New ListViewItem
 
             ' The Tag holds the row key "cle", which the buttons read back into num_ent.
-            oListtegy.Tag = DnRech.Fields.Item("cle").Value
-            oListtegy.Text = DnRech.Fields.Item("type").Value
-            oListtegy.SubItems.Add(DnRech.Fields.Item("chevaux").Value)
-            oListtegy.SubItems.Add(DnRech.Fields.Item("T1K").Value)
-            oListtegy.SubItems.Add(DnRech.Fields.Item("T1").Value)
-            oListtegy.SubItems.Add(DnRech.Fields.Item("T2K").Value)
-            oListtegy.SubItems.Add(DnRech.Fields.Item("T2").Value)
-            oListtegy.SubItems.Add(DnRech.Fields.Item("AJ").Value)
-            oListtegy.SubItems.Add(DnRech.Fields.Item("T3").Value)
-            ListView1.Items.Add(oListtegy)
+            oListItem.Tag = DnRech.Fields.Item("cle").Value
+            oListItem.Text = DnRech.Fields.Item("type").Value
+            oListItem.SubItems.Add(DnRech.Fields.Item("chevaux").Value)
+            oListItem.SubItems.Add(DnRech.Fields.Item("T1K").Value)
+            oListItem.SubItems.Add(DnRech.Fields.Item("T1").Value)
+            oListItem.SubItems.Add(DnRech.Fields.Item("T2K").Value)
+            oListItem.SubItems.Add(DnRech.Fields.Item("T2").Value)
+            oListItem.SubItems.Add(DnRech.Fields.Item("AJ").Value)
+            oListItem.SubItems.Add(DnRech.Fields.Item("T3").Value)
+            ListView1.Items.Add(oListItem)
 
             DnRech.MoveNext()
         End While
@@ -112,7 +112,7 @@ erreur:
         dlg.ShowDialog()
         dlg.Dispose()
         dlg.Close()
-        Call Form1_Load(Me, e)
+        Call TARIFS_Load(Me, e)
 fin:
         Exit Sub
 erreur:
@@ -142,7 +142,7 @@ erreur:
             End If
             ' The key is reset and the list reloaded even when the delete was cancelled.
             num_ent = 0
-            Call Form1_Load(Me, e)
+            Call TARIFS_Load(Me, e)
         End If
 fin:
         Exit Sub
@@ -154,7 +154,7 @@ erreur:
         Resume fin
     End Sub
 
-    Private Sub bnt_modifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnt_modifier.Click
+    Private Sub btn_modifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_modifier.Click
         On Error GoTo erreur
         If ListView1.SelectedItems.Count > 0 Then
             If ListView1.SelectedItems(0).Focused Then
@@ -168,7 +168,7 @@ erreur:
         ' The key is reset to 0 after the dialog closes, and the list is reloaded even if no row
         ' was selected.
         num_ent = 0
-        Call Form1_Load(Me, e)
+        Call TARIFS_Load(Me, e)
 fin:
         Exit Sub
 erreur:
@@ -182,7 +182,7 @@ erreur:
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         On Error GoTo erreur
         Call ListView1_Click(Me, e)
-        Call bnt_modifier_Click(Me, e)
+        Call btn_modifier_Click(Me, e)
 fin:
         Exit Sub
 erreur:

@@ -22,14 +22,14 @@ Partial Public Class frmACCUEIL
     Public WithEvents Cquitter As System.Windows.Forms.Button
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents cmd_param As System.Windows.Forms.Button
-    Friend WithEvents cms_tarifs As System.Windows.Forms.Button
+    Friend WithEvents cmd_tarifs As System.Windows.Forms.Button
     Friend WithEvents cmd_factures As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmACCUEIL))
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
-        Me.cms_tarifs = New System.Windows.Forms.Button
+        Me.cmd_tarifs = New System.Windows.Forms.Button
         Me.cmd_param = New System.Windows.Forms.Button
         Me.Cquitter = New System.Windows.Forms.Button
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
@@ -51,7 +51,7 @@ Partial Public Class frmACCUEIL
         '
         'GroupBox3
         '
-        Me.GroupBox3.Controls.Add(Me.cms_tarifs)
+        Me.GroupBox3.Controls.Add(Me.cmd_tarifs)
         Me.GroupBox3.Controls.Add(Me.cmd_param)
         Me.GroupBox3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBox3.Location = New System.Drawing.Point(32, 32)
@@ -61,16 +61,16 @@ Partial Public Class frmACCUEIL
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "PARAMETRAGE"
         '
-        'cms_tarifs
+        'cmd_tarifs
         '
-        Me.cms_tarifs.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cms_tarifs.Image = CType(resources.GetObject("cms_tarifs.Image"), System.Drawing.Image)
-        Me.cms_tarifs.Location = New System.Drawing.Point(176, 32)
-        Me.cms_tarifs.Name = "cms_tarifs"
-        Me.cms_tarifs.Size = New System.Drawing.Size(104, 88)
-        Me.cms_tarifs.TabIndex = 6
-        Me.cms_tarifs.Text = "BAREMES"
-        Me.cms_tarifs.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.cmd_tarifs.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmd_tarifs.Image = CType(resources.GetObject("cmd_tarifs.Image"), System.Drawing.Image)
+        Me.cmd_tarifs.Location = New System.Drawing.Point(176, 32)
+        Me.cmd_tarifs.Name = "cmd_tarifs"
+        Me.cmd_tarifs.Size = New System.Drawing.Size(104, 88)
+        Me.cmd_tarifs.TabIndex = 6
+        Me.cmd_tarifs.Text = "BAREMES"
+        Me.cmd_tarifs.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         '
         'cmd_param
         '

@@ -66,7 +66,7 @@ erreur:
     End Sub
 
 
-    Private Sub cms_tarifs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_tarifs.Click
+    Private Sub cmd_tarifs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_tarifs.Click
         On Error GoTo erreur
         Dim tf As TARIFS
         tf = New TARIFS
