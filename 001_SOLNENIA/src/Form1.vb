@@ -103,7 +103,7 @@ L2: End Sub
             End Select
         End If
 
-        If CType(Edurée, Short) = 0 Then
+        If Edurée = 0 Then
             MsgBox("Veuillez préciser la durée du prêt en années ou en mois. ")
             Exit Sub
         End If
@@ -129,7 +129,7 @@ L2: End Sub
                     Exit Sub
                 End If
 
-                var = CType(txt_interet.Text, String)
+                var = txt_interet.Text
                 ' The first "." (or, if there is none, the first ",") is replaced by the character
                 ' in virgule before conversion.
                 vlong = InStr(txt_interet.Text, ".")
@@ -137,7 +137,6 @@ L2: End Sub
                     vlong = InStr(txt_interet.Text, ",")
                 End If
                 If vlong > 0 Then
-                    var = CType(txt_interet.Text, String)
                     Mid(var, vlong, 1) = virgule
                 End If
                 tauxannuel = CType(var, Double)
@@ -149,7 +148,7 @@ L2: End Sub
 
             '************************************
             '******* Def variables
-            Rduree = Val(CStr(Edurée))
+            Rduree = Edurée
             Rtaux = tauxannuel
 
             ' Rates above 1 are taken as percentages (5 becomes 0.05); rates of 1 or less are used
@@ -227,7 +226,7 @@ L2: End Sub
             dateprev = DateAdd(DateInterval.Month, echte, dateprev)
             DnRech.Fields("echeance").Value = dateprev
             ' cle holds the four-digit year of the due date.
-            DnRech.Fields("cle").Value = Format(CType(dateprev, Date), "yyyy")
+            DnRech.Fields("cle").Value = Format(dateprev, "yyyy")
             Dim interet As Decimal
             Dim rembourse As Decimal
             Dim Ssolde As Decimal

@@ -101,7 +101,7 @@ L0:
         On Error Resume Next
         ' The result is always 0, whether or not the launch worked; a failure only shows a
         ' message.
-        link = Shell(appname, CStr(AppWinStyle.MaximizedFocus), False, -1) >= 31
+        link = Shell(appname, AppWinStyle.MaximizedFocus, False, -1) >= 31
         If Err.Number <> 0 Then MsgBox("Impossible de charger l'application " & appname)
         MStartApp = 0
     End Function

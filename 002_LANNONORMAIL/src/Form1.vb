@@ -37,7 +37,7 @@ Public Class Form1
         Obj_Word.ActiveDocument.SendMail()
         ' The message blocks, so the document and Word stay open until the user confirms the
         ' e-mail has gone.
-        MsgBox("Veuillez cliquer sur ""oui"" lorsque votre e-mail sera parti", 0)
+        MsgBox("Veuillez cliquer sur ""oui"" lorsque votre e-mail sera parti", MsgBoxStyle.OkOnly)
 recommencer:
         ' Success and both error paths end here. Errors are ignored so that a missing document
         ' does not stop the cleanup.

@@ -48,7 +48,7 @@ L0:
 L1:
         cmb_type.Items.Clear()
         vrequete = "select DISTINCT type from RBT"
-        DnRech = db.OpenRecordset(vrequete, , )
+        DnRech = db.OpenRecordset(vrequete)
         While DnRech.EOF = False
             cmb_type.Items.Add(DnRech.Fields("type").Value)
             DnRech.MoveNext()
@@ -68,7 +68,7 @@ L2:
 
         ' Quotes are doubled so the selected text stays inside the SQL string literal.
         vrequete = "select DISTINCT chevaux  from RBT where type ='" & Replace(cmb_type.SelectedItem & "", "'", "''") & "'"
-        DnRech = db.OpenRecordset(vrequete, , )
+        DnRech = db.OpenRecordset(vrequete)
         While DnRech.EOF = False
             cmb_chevaux.Items.Add(DnRech.Fields("chevaux").Value)
             DnRech.MoveNext()
@@ -87,7 +87,7 @@ L2:
     Private Sub cmb_chevaux_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_chevaux.TextChanged
         cmb_tranche.Items.Clear()
         vrequete = "select * from RBT where type ='" & Replace(cmb_type.SelectedItem & "", "'", "''") & "' and chevaux ='" & Replace(cmb_chevaux.SelectedItem & "", "'", "''") & "'"
-        DnRech = db.OpenRecordset(vrequete, , )
+        DnRech = db.OpenRecordset(vrequete)
         Dim t1k As String
         Dim t2k As String
         While DnRech.EOF = False
@@ -96,11 +96,11 @@ L2:
             ' supply the lower bound of the following band.
             If DnRech.Fields("T1K").Value > 0 Then
                 cmb_tranche.Items.Add("de 0 à " & DnRech.Fields("T1K").Value)
-                t1k = CType(DnRech.Fields("T1K").Value, String)
+                t1k = DnRech.Fields("T1K").Value
             End If
             If DnRech.Fields("T2K").Value > 0 Then
                 cmb_tranche.Items.Add("de " & Format((Val(t1k) + 1), "#.###") & " jusqu'à " & DnRech.Fields("T2K").Value)
-                t2k = CType(DnRech.Fields("T2K").Value, String)
+                t2k = DnRech.Fields("T2K").Value
             End If
             If DnRech.Fields("T3").Value > 0 Then
                 cmb_tranche.Items.Add("Au dessus de " & Format(Val(t2k), "#.###"))
@@ -128,10 +128,10 @@ L2:
         If cmb_type.SelectedIndex > -1 And cmb_chevaux.SelectedIndex > -1 And cmb_tranche.SelectedIndex > -1 Then
             ' Val gives 0 for empty or non-numeric text, so nothing is computed.
             If Val(txt_kms.Text) = 0 Then Exit Sub
-            tranche = CType(cmb_tranche.SelectedIndex, Short)
+            tranche = cmb_tranche.SelectedIndex
             vrequete = "select * from RBT where type = '" & Replace(cmb_type.SelectedItem & "", "'", "''") & "' and chevaux ='" & Replace(cmb_chevaux.SelectedItem & "", "'", "''") & "'"
 
-            DnRech = db.OpenRecordset(vrequete, , )
+            DnRech = db.OpenRecordset(vrequete)
             If DnRech.EOF = False Then
                 taux1 = DnRech.Fields("T1").Value
                 taux2 = DnRech.Fields("T2").Value
@@ -142,7 +142,7 @@ L2:
             ' The vehicle type is taken by list position, not by name: 0 car, 1 moped, 2
             ' motorcycle. This holds only while the distinct types come back from RBT in that
             ' order.
-            Select Case CType(cmb_type.SelectedIndex, Short)
+            Select Case cmb_type.SelectedIndex
                 Case 0 ' voiture
                     ' The band is also taken by position. This assumes T1K, T2K and T3 were all
                     ' positive, so the list has exactly three entries.

@@ -8,7 +8,7 @@ Partial Public Class TARIFS
 
         'Ajoutez une fonction d'initialisation après l'appel InitializeComponent()
 
-        PersonnaliseComponent(CType(Me, Form))
+        PersonnaliseComponent(Me)
     End Sub
 
 #Region "Suivi d'un catalogue de tarifs"
@@ -100,7 +100,6 @@ erreur:
     End Sub
 
     Private Sub ListView1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.TextChanged
-        i = i
     End Sub
 
     Private Sub btn_ajouter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ajouter.Click

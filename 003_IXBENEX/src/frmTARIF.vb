@@ -132,8 +132,6 @@ suite:
         DnRech.Fields("AJ").Value = zone_total
         DnRech.Update()
         DnRech.Close()
-        GoTo masquer
-        Resume masquer
 masquer:
         ' Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other windows disabled.
         Me.Close()
