@@ -68,9 +68,9 @@ Module IMMO01
     Public zone_total As String
     Public zone_texte As String
 
-    Public Rnum_bas As Integer 'num?ro de pr?l?vement
-    Public Rper_sel As Integer 'p?riodicit?
-    Public Rnum_his As Integer 'num?ro d'historique
+    Public Rnum_bas As Integer 'numéro de prélèvement
+    Public Rper_sel As Integer 'périodicité
+    Public Rnum_his As Integer 'numéro d'historique
     Public Rpass As String ' Mot de passe fourni
     Public Rper_sup As Integer
     Public rtext1 As String
@@ -89,7 +89,7 @@ Module IMMO01
     Public Hneg As Integer
     Public Htyp_per As String
     Public JCV1 As Double
-    '----- D?claration des variables g?n?rales ------
+    '----- Déclaration des variables générales ------
     Public str_CLIENT As String
     Public taux As Double
     Public ajout As Double
@@ -117,7 +117,7 @@ Module IMMO01
     Public nom_report As ReportDocument
     Public Rparaerr As Integer 'indicateur d'erreur
     Public Rparaap As Integer 'indicateur de saisie appartement
-    Public Rnomdot As String 'nom du document de r?f?rence
+    Public Rnomdot As String 'nom du document de référence
 
     Public resnomfic As String
     Public code_sit As Integer
@@ -141,7 +141,7 @@ Module IMMO01
     Public nbjours As Long
     Public Hjour As Date
     Public Hheure As Date
-    Public date1 As Date 'Date d'?mission du document
+    Public date1 As Date 'Date d'émission du document
     Public date2 As Date 'Date facture
     Public version As String
     Public Efichier As String
@@ -153,10 +153,10 @@ Module IMMO01
     Public num_ent As Integer
     Public Rdate As Date ' Date du jour saisie
     Public mot_de_passe As String
-    Public Rescolor As Integer ' Couleur s?lectionn?e
-    Public Resfond As Integer '?ffet 3D ou non
+    Public Rescolor As Integer ' Couleur sélectionnée
+    Public Resfond As Integer 'Effet 3D ou non
     Public align As Double 'Alignement des textes dans les etats
-    Public str_Logiciel As String 'D?finit si le logiciel qui envoi le courrier est  G?rim ou CCP
+    Public str_Logiciel As String 'Définit si le logiciel qui envoi le courrier est  Gérim ou CCP
 
     Public str_Type_Envoi As String
 

@@ -11,8 +11,8 @@ Module MCOMMUN
         On Error GoTo L1
         DAODBEngine_definst.CompactDatabase(GCOMMUN.Gpath & "IMMOMDB\IMMO.MDB", GCOMMUN.Gpath & "IMMOMDB\COMP.MDB")
         ' If deletion fails, COMP.MDB is left beside the original and the rename is skipped.
-        Kill(GCOMMUN.Gpath & "IMMOMDB\IMMO.MDB") 'D&eacute;truit la base sans compactage
-        Rename(GCOMMUN.Gpath & "IMMOMDB\COMP.MDB", GCOMMUN.Gpath & "IMMOMDB\IMMO.MDB") 'renomme la base compact&eacute;e
+        Kill(GCOMMUN.Gpath & "IMMOMDB\IMMO.MDB") 'Détruit la base sans compactage
+        Rename(GCOMMUN.Gpath & "IMMOMDB\COMP.MDB", GCOMMUN.Gpath & "IMMOMDB\IMMO.MDB") 'renomme la base compactée
 L0:
         Exit Sub
 L1:
@@ -25,7 +25,7 @@ L1:
         Dim Vindice As Short
         Dim Vlib As String
         '-------------------------------------------------------------------------------
-        'Cr?e des tables en m?moires (utilisation de type uniquement) chargement global
+        'Crée des tables en mémoires (utilisation de type uniquement) chargement global
         '-------------------------------------------------------------------------------
 
         Gnumfichier = FreeFile()
@@ -71,7 +71,7 @@ L0:
     Public Sub Mnumdec(ByRef ToucheAscii As Short)
         Select Case ToucheAscii
             ' Both keys map to the culture's separator, so either one types the right character.
-            Case Asc(","), Asc(".") 'La saisie de points ou virgule est accept&eacutee
+            Case Asc(","), Asc(".") 'La saisie de points ou virgule est acceptée
                 ToucheAscii = Asc(virgule)
         End Select
         If (ToucheAscii < 48 Or ToucheAscii > 57) And Not ToucheAscii = Asc(virgule) And Not ToucheAscii = 8 Then

@@ -26,12 +26,12 @@ sortie_erreur:
         virgule = NumberFormatInfo.CurrentInfo.NumberDecimalSeparator
         Dim chaine As String
 
-        'R?cup?ration des couleurs des contr?les
+        'Récupération des couleurs des contrôles
         If IsNothing(db) Then
             Dim struc As couleur
             db = DAODBEngine_definst.OpenDatabase(Application.StartupPath & "\rembours.mdb", False)
 
-            'Valeurs par d?faut sont initialis?es
+            'Valeurs par défaut sont initialisées
             c_Button = Color.LightGray
             c_Group = Color.LightGray
             c_Panel = Color.LightGray
