@@ -4,7 +4,7 @@ Imports IXBENEX
 
 Public Class IxbenexTests
 
-    ''' <summary>X1: the home window is styled and its three buttons open their screens.</summary>
+    ''' <summary>The home window is styled and its three buttons open their screens.</summary>
     <Fact>
     Public Sub HomeOpensItsScreens()
         Db.Scales()
@@ -22,7 +22,7 @@ Public Class IxbenexTests
         Ui.Done()
     End Sub
 
-    ''' <summary>X2: BAREMES adds, changes (button and double-click) and deletes rate scales.</summary>
+    ''' <summary>BAREMES adds, changes (button and double-click) and deletes rate scales.</summary>
     <Fact>
     Public Sub BaremesAddsChangesAndDeletesScales()
         Db.Run("DELETE FROM RBT")
@@ -61,7 +61,7 @@ Public Class IxbenexTests
         Assert.Equal(0, Db.Rows("SELECT * FROM RBT").Rows.Count)
     End Sub
 
-    ''' <summary>X2: frmTARIF refuses a rate that is not a number, shows frmErreur and writes nothing.</summary>
+    ''' <summary>frmTARIF refuses a rate that is not a number, shows frmErreur and writes nothing.</summary>
     <Fact>
     Public Sub ScaleWithATextRateIsRefused()
         Db.Run("DELETE FROM RBT")
@@ -82,7 +82,7 @@ Public Class IxbenexTests
         Assert.Equal(0, Db.Rows("SELECT * FROM RBT").Rows.Count)
     End Sub
 
-    ''' <summary>X2: a row that BAREMES can't read shows frmErreur, and the list is drawn again.</summary>
+    ''' <summary>A row that BAREMES can't read shows frmErreur, and the list is drawn again.</summary>
     <Fact>
     Public Sub AnUnreadableScaleLeavesTheListDrawn()
         Db.Scales()
@@ -96,7 +96,7 @@ Public Class IxbenexTests
         Ui.Done()
     End Sub
 
-    ''' <summary>X3: from the home window, the lists come from RBT and Calculer gives the amount.</summary>
+    ''' <summary>From the home window, the lists come from RBT and Calculer gives the amount.</summary>
     <Fact>
     Public Sub CalculGivesTheAllowance()
         Db.Scales()
@@ -123,7 +123,7 @@ Public Class IxbenexTests
         Assert.Equal(Format(8750, "F"), amount)
     End Sub
 
-    ''' <summary>X3: the lower bands' amount plus the distance within the band, and the band warnings.</summary>
+    ''' <summary>The lower bands' amount plus the distance within the band, and the band warnings.</summary>
     <Theory>
     <InlineData(0, 0, "4000", "2000.00", Nothing)>
     <InlineData(0, 0, "6000", "", "Cette tranche s'applique aux kilométrages inférieurs à 5.001 kilomètres par an.")>
@@ -175,7 +175,7 @@ Public Class IxbenexTests
         Return String.Join(" ", list.ListView1.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
     End Function
 
-    ''' <summary>X4: Imprimer writes the remboursements row with cle 3, then overwrites it; Editions shows it.</summary>
+    ''' <summary>Imprimer writes the remboursements row with cle 3, then overwrites it; Editions shows it.</summary>
     <Fact>
     Public Sub ImprimerWritesTheAllowanceThatEditionsShows()
         Db.Scales()

@@ -5,7 +5,7 @@ Imports LANNONOR_MAIL
 Public Class MailTests
 
     ''' <summary>
-    ''' M1: LANNONOR_MAIL, run as a user runs it, mails the clipboard's text (or, with an empty
+    ''' LANNONOR_MAIL, run as a user runs it, mails the clipboard's text (or, with an empty
     ''' clipboard, nothing), shows its message, and ends once the message is answered.
     ''' </summary>
     <Theory>
@@ -40,7 +40,7 @@ Public Class MailTests
         End Using
     End Sub
 
-    ''' <summary>M2: Presenteword takes the spaces out before commas and collapses repeated commas.</summary>
+    ''' <summary>Presenteword takes the spaces out before commas and collapses repeated commas.</summary>
     <Fact>
     Public Sub PresentewordTidiesTheCommas()
         IMFOWORD.Obj_Document = New Microsoft.Office.Interop.Word.Application().Documents.Add()

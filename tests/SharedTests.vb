@@ -4,7 +4,7 @@ Imports Xunit
 Public Class SharedTests
     Private Shared ReadOnly Ini As String = Path.Combine(Application.StartupPath, "color.ini")
 
-    ''' <summary>X5: the colour screen saves the chosen colours, then the defaults; each next start applies them.</summary>
+    ''' <summary>The colour screen saves the chosen colours, then the defaults; each next start applies them.</summary>
     <Fact>
     Public Sub ParametrageSavesTheColoursThatTheNextStartApplies()
         Dim chosen = Color.FromArgb(255, 10, 20, 30)
@@ -38,7 +38,7 @@ Public Class SharedTests
     End Sub
 
     ''' <summary>
-    ''' X5: a color.ini too short, or with a value out of range, keeps the defaults from there on,
+    ''' A color.ini too short, or with a value out of range, keeps the defaults from there on,
     ''' and the colour screen can still write a whole one.
     ''' </summary>
     <Theory>
@@ -60,7 +60,7 @@ Public Class SharedTests
         End Try
     End Sub
 
-    ''' <summary>E1: an error trap shows frmErreur with the error; Reprendre goes on.</summary>
+    ''' <summary>An error trap shows frmErreur with the error; Reprendre goes on.</summary>
     <Fact>
     Public Sub ErrorScreenShowsTheErrorAndReprendreGoesOn()
         Db.Run("DELETE FROM RBT")
@@ -80,7 +80,7 @@ Public Class SharedTests
         Assert.NotEmpty(shown(1))
     End Sub
 
-    ''' <summary>C1: the common routines of MCOMMUN, with GCOMMUN set by their caller.</summary>
+    ''' <summary>The common routines of MCOMMUN, with GCOMMUN set by their caller.</summary>
     <Fact>
     Public Sub CommonRoutinesDoWhatTheirCommentsSay()
         Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & "/"
@@ -121,7 +121,7 @@ Public Class SharedTests
         End Try
     End Sub
 
-    ''' <summary>C1: a compaction that fails says so and leaves the original database in place.</summary>
+    ''' <summary>A compaction that fails says so and leaves the original database in place.</summary>
     <Fact>
     Public Sub FailedCompactionKeepsTheOriginal()
         Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & "/"

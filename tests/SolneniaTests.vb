@@ -4,7 +4,7 @@ Imports SOLNENIA
 
 Public Class SolneniaTests
 
-    ''' <summary>S1, S2: from the home window, Calculer gives the payment, or says what is missing.</summary>
+    ''' <summary>From the home window, Calculer gives the payment, or says what is missing.</summary>
     <Fact>
     Public Sub HomeOpensTheScheduleThatCalculatesThePayment()
         Dim payment As String = Nothing
@@ -41,7 +41,7 @@ Public Class SolneniaTests
         Assert.Equal(Format(860.66, "F"), payment)
     End Sub
 
-    ''' <summary>S2: each way of writing the rate and the duration, and each period.</summary>
+    ''' <summary>Each way of writing the rate and the duration, and each period.</summary>
     <Fact>
     Public Sub RatesDurationsAndPeriodsGiveTheirPayment()
         Using f As New Form1
@@ -68,7 +68,7 @@ Public Class SolneniaTests
         End Using
     End Sub
 
-    ''' <summary>S4: Effacer empties the fields; amount and durations take digits, the rate a decimal.</summary>
+    ''' <summary>Effacer empties the fields; amount and durations take digits, the rate a decimal.</summary>
     <Fact>
     Public Sub EffacerAndTheKeyFilters()
         Using f As New Form1
@@ -100,7 +100,7 @@ Public Class SolneniaTests
         End Using
     End Sub
 
-    ''' <summary>S3: Imprimer writes one amortissements row a payment and Editions shows them.</summary>
+    ''' <summary>Imprimer writes one amortissements row a payment and Editions shows them.</summary>
     <Fact>
     Public Sub ImprimerWritesTheScheduleThatEditionsShows()
         Dim shown = -1
