@@ -132,7 +132,6 @@ suite:
         DnRech.Fields("AJ").Value = zone_total
         DnRech.Update()
         DnRech.Close()
-masquer:
         ' Close, not Hide, ends the dialog: under Mono a hidden dialog leaves the other windows disabled.
         Me.Close()
 fin:
